@@ -34,9 +34,9 @@ Public Module GlobalVariables
     ''' The second argument is the backing field, passed ByRef; it is overwritten and True returned
     ''' only when the default comparer sees a difference.
     ''' </summary>
-    Friend Function SetIfChanged(Of T)(ByVal value As T, ByRef newValue As T) As Boolean
-        If Not EqualityComparer(Of T).Default.Equals(value, newValue) Then
-            newValue = value
+    Friend Function SetIfChanged(Of T)(ByVal value As T, ByRef field As T) As Boolean
+        If Not EqualityComparer(Of T).Default.Equals(value, field) Then
+            field = value
             Return True
         End If
         Return False
