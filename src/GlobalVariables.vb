@@ -13,7 +13,7 @@ Public Module GlobalVariables
         End Get
         Set(ByVal value As String)
             ' Setting the same value again notifies nobody.
-            If SetIfChanged(Of String)(value, _strSupportTeam) Then
+            If SetIfChanged(value, _strSupportTeam) Then
                 RaiseEvent PropertyChanged("strSupportTeam", value)
             End If
         End Set
@@ -24,7 +24,7 @@ Public Module GlobalVariables
             Return _strSSFolder
         End Get
         Set(ByVal value As String)
-            If SetIfChanged(Of String)(value, _strSSFolder) Then
+            If SetIfChanged(value, _strSSFolder) Then
                 RaiseEvent PropertyChanged("strSSFolder", value)
             End If
         End Set
